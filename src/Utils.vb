@@ -1,0 +1,56 @@
+Imports System.Text
+
+Public Class Utils
+
+    ''' <summary>
+    ''' With outputInHex, the bytes are decoded with Encoding.Default and encoded again before the
+    ''' hex formatting.
+    ''' </summary>
+    Public Function byte2str(ByVal byteArray() As Byte, Optional ByVal outputInHex As Boolean = False) As String
+        Dim output As String = Nothing
+        If outputInHex Then
+            output = str2hex(Encoding.Default.GetString(byteArray))
+        Else
+            output = Encoding.Default.GetString(byteArray)
+        End If
+        Return output
+    End Function
+
+    Public Function str2byte(ByVal str As String, Optional ByVal inputIsHex As Boolean = False) As Byte()
+        Dim output As Byte()
+        If inputIsHex Then
+            output = Encoding.Default.GetBytes(hex2str(str))
+        Else
+            output = Encoding.Default.GetBytes(str)
+        End If
+        Return output
+    End Function
+
+    Public Function hex2str(ByVal hex As String) As String
+        ' Spaces and colons are dropped, so "0A:BC" and "0A BC" parse like "0ABC". An odd digit
+        ' count gets a leading zero: "ABC" becomes "0ABC", giving bytes 0x0A and 0xBC.
+        hex = hex.Replace(" ", "").Replace(":", "")
+        Dim length = hex.Length
+        ' half is the last index, not the count: 4 digits give half 1 and an array of two bytes.
+        Dim half = length \ 2
+        If length Mod 2 = 0 Then
+            half = half - 1
+        Else
+            hex = "0" & hex
+        End If
+        Dim byteArray(half) As Byte
+        For i = 0 To half
+            byteArray(i) = Convert.ToByte(hex.Substring(i * 2, 2), 16)
+        Next
+        Return byte2str(byteArray)
+    End Function
+
+    Public Function str2hex(ByVal text As String, Optional ByVal delimiter As String = "") As String
+        Dim output As String = Nothing
+        Dim bytes As Byte() = str2byte(text)
+        ' BitConverter gives "0A-BC". With the default empty delimiter this becomes "0ABC".
+        output = BitConverter.ToString(bytes).Replace("-", delimiter)
+        Return output
+    End Function
+
+End Class
