@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
@@ -197,13 +199,15 @@ Partial Public Class Main
             End If
             Dim swapwith = ""
             swapwith = Hashes.Text
-            ' Exit Try skips the write-back, so file is unchanged when the pattern is absent.
-            If padded.Contains(selected) = False Then
+            ' Exit Try skips the write-back, so file is unchanged when the pattern is absent. Only a
+            ' hash that starts on a byte, at an even digit, counts: "(?:..)*?" steps whole bytes.
+            If Regex.IsMatch(padded, "^(?:..)*?" & selected) = False Then
                 finishcode = 2
                 Exit Try
             End If
-            ' Replace swaps every occurrence, not only the first.
-            padded = padded.Replace(selected, swapwith)
+            ' Replace swaps every occurrence, not only the first. \G starts each match where the last
+            ' one ended, so each replaced hash also starts on a byte.
+            padded = Regex.Replace(padded, "\G((?:..)*?)" & selected, "${1}" & swapwith)
             Status("Finishing swap operation...")
             ' file is reassigned only after the conversion back to bytes succeeds. An exception
             ' before this line leaves the previous bytes in place.
@@ -247,11 +251,11 @@ Partial Public Class Main
             Dim selected = Hashes.Text
             Hashes.SelectedIndex = SwapWithBox2.SelectedIndex
             Dim swapwith = Hashes.Text
-            If padded.Contains(selected) = False Then
+            If Regex.IsMatch(padded, "^(?:..)*?" & selected) = False Then
                 finishcode = 2
                 Exit Try
             End If
-            padded = padded.Replace(selected, swapwith)
+            padded = Regex.Replace(padded, "\G((?:..)*?)" & selected, "${1}" & swapwith)
             Status("Finishing swap operation...")
             file = StrUtils.str2byte(padded, True)
             finishcode = 1

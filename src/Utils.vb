@@ -3,13 +3,12 @@ Imports System.Text
 Public Class Utils
 
     ''' <summary>
-    ''' With outputInHex, the bytes are decoded with Encoding.Default and encoded again before the
-    ''' hex formatting.
+    ''' With outputInHex, each byte becomes two uppercase hex digits, with no separator.
     ''' </summary>
     Public Function byte2str(ByVal byteArray() As Byte, Optional ByVal outputInHex As Boolean = False) As String
         Dim output As String = Nothing
         If outputInHex Then
-            output = str2hex(Encoding.Default.GetString(byteArray))
+            output = BitConverter.ToString(byteArray).Replace("-", "")
         Else
             output = Encoding.Default.GetString(byteArray)
         End If
@@ -19,7 +18,10 @@ Public Class Utils
     Public Function str2byte(ByVal str As String, Optional ByVal inputIsHex As Boolean = False) As Byte()
         Dim output As Byte()
         If inputIsHex Then
-            output = Encoding.Default.GetBytes(hex2str(str))
+            ' Parsed as hex2str parses, but straight to bytes, so no text encoding can change them.
+            str = str.Replace(" ", "").Replace(":", "")
+            If str.Length Mod 2 = 1 Then str = "0" & str
+            output = Enumerable.Range(0, str.Length \ 2).Select(Function(i) Convert.ToByte(str.Substring(i * 2, 2), 16)).ToArray()
         Else
             output = Encoding.Default.GetBytes(str)
         End If

@@ -6,7 +6,7 @@ Imports Xunit
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' Run under Xvfb and an ISO-8859-1 locale, as the README's test command does.
+' Run under Xvfb, as the README's test command does.
 Public Class MainTests
     Implements IDisposable
 
@@ -21,6 +21,9 @@ Public Class MainTests
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Dispose()
     End Sub
+
+    ' Michael's and player_one's hashes, each starting at an odd hex digit, across byte boundaries.
+    Private Shared ReadOnly Straddling As Byte() = {&H10, &HD7, &H11, &H4C, &H92, &H19, &HB2, &H2D, &HBA, &HF0}
 
     ' Every byte value from 0x00 to 0xFF, with the hash at two places among them.
     Private Shared Function Block(ParamArray hash As Byte()) As Byte()
@@ -55,31 +58,31 @@ Public Class MainTests
 
     <Fact>
     Public Sub SwapPlayerReplacesEveryOccurrence()
-        Open(Block(&HD, &H71, &H14, &HC9))
+        Open(Block(&HD, &H71, &H14, &HC9).Concat(Straddling).ToArray())
         form.SwapWithBox1.SelectedItem = "a_c_chimp"
         form.Button1.PerformClick()
-        Assert.Equal(Block(&HA8, &H68, &H37, &H15), FileBytes())
+        Assert.Equal(Block(&HA8, &H68, &H37, &H15).Concat(Straddling), FileBytes())
         Assert.Equal("Character hash swapped successfully", form.Label7.Text)
     End Sub
 
     <Fact>
     Public Sub SwapModelReplacesTheSelectedModel()
-        Open(Block(&H9B, &H22, &HDB, &HAF))
+        Open(Block(&H9B, &H22, &HDB, &HAF).Concat(Straddling).ToArray())
         form.ModelSelectionBox.SelectedItem = "player_one"
         form.SwapWithBox2.SelectedItem = "player_two"
         form.Button2.PerformClick()
-        Assert.Equal(Block(&H9B, &H81, &HF, &HA2), FileBytes())
+        Assert.Equal(Block(&H9B, &H81, &HF, &HA2).Concat(Straddling), FileBytes())
         Assert.Equal("Model hash swapped successfully", form.Label7.Text)
     End Sub
 
     <Fact>
     Public Sub SwapOfAnAbsentHashLeavesTheFile()
-        Dim bytes = Block(&H9B, &H22, &HDB, &HAF)
+        Dim bytes = Block(&H9B, &H81, &HF, &HA2).Concat(Straddling).ToArray()
         Open(bytes)
         form.Button1.PerformClick()
         Assert.Same(bytes, FileBytes())
         Assert.Equal("The hash to replace could not be found in the file", form.Label7.Text)
-        form.ModelSelectionBox.SelectedItem = "player_two"
+        form.ModelSelectionBox.SelectedItem = "player_one"
         form.Button2.PerformClick()
         Assert.Same(bytes, FileBytes())
         Assert.Equal("The hash to replace could not be found in the file", form.Label7.Text)
@@ -99,11 +102,11 @@ Public Class UtilsTests
     Private ReadOnly StrUtils As New Utils
 
     <Fact>
-    Public Sub Hex2StrDropsSeparatorsAndPadsOddDigitCounts()
-        Dim expected = New Byte() {&HA, &HBC}
-        Assert.Equal(expected, StrUtils.str2byte(StrUtils.hex2str("0A:BC")))
-        Assert.Equal(expected, StrUtils.str2byte(StrUtils.hex2str("0A BC")))
-        Assert.Equal(expected, StrUtils.str2byte(StrUtils.hex2str("ABC")))
+    Public Sub HexParsingDropsSeparatorsAndPadsOddDigitCounts()
+        For Each digits As String In {"0A:4B", "0A 4B", "A4B"}
+            Assert.Equal(vbLf & "K", StrUtils.hex2str(digits))
+            Assert.Equal(New Byte() {&HA, &H4B}, StrUtils.str2byte(digits, True))
+        Next
     End Sub
 
     <Fact>
