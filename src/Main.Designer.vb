@@ -321,7 +321,7 @@ Partial Public Class Main
     ''' This stays Nothing until a file is read into it.
     ''' </summary>
     Dim file As Byte()
-    Dim finishcode As Object = 0
+    Dim finishcode As Integer = 0
 
     Public Sub New()
         InitializeComponent()
