@@ -197,8 +197,7 @@ Partial Public Class Main
             ElseIf PlayerSelectionBox.Text = "Trevor" Then
                 selected = trevor
             End If
-            Dim swapwith = ""
-            swapwith = Hashes.Text
+            Dim swapwith = Hashes.Text
             ' Exit Try skips the write-back, so file is unchanged when the pattern is absent. Only a
             ' hash that starts on a byte, at an even digit, counts: "(?:..)*?" steps whole bytes.
             If Regex.IsMatch(padded, "^(?:..)*?" & selected) = False Then

@@ -48,11 +48,9 @@ Public Class Utils
     End Function
 
     Public Function str2hex(ByVal text As String, Optional ByVal delimiter As String = "") As String
-        Dim output As String = Nothing
         Dim bytes As Byte() = str2byte(text)
         ' BitConverter gives "0A-BC". With the default empty delimiter this becomes "0ABC".
-        output = BitConverter.ToString(bytes).Replace("-", delimiter)
-        Return output
+        Return BitConverter.ToString(bytes).Replace("-", delimiter)
     End Function
 
 End Class
