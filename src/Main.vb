@@ -188,7 +188,7 @@ Partial Public Class Main
         Try
             ' The whole file becomes one hex string, two uppercase digits per byte with no
             ' separator, so the search and replace below act on hex text.
-            Dim padded = StrUtils.byte2str(file, True)
+            Dim fileHex = StrUtils.byte2str(file, True)
             Dim selected = ""
             If PlayerSelectionBox.Text = "Michael" Then
                 selected = michael
@@ -200,17 +200,17 @@ Partial Public Class Main
             Dim swapwith = Hashes.Text
             ' Exit Try skips the write-back, so file is unchanged when the pattern is absent. Only a
             ' hash that starts on a byte, at an even digit, counts: "(?:..)*?" steps whole bytes.
-            If Regex.IsMatch(padded, "^(?:..)*?" & selected) = False Then
+            If Regex.IsMatch(fileHex, "^(?:..)*?" & selected) = False Then
                 finishcode = 2
                 Exit Try
             End If
             ' Replace swaps every occurrence, not only the first. \G starts each match where the last
             ' one ended, so each replaced hash also starts on a byte.
-            padded = Regex.Replace(padded, "\G((?:..)*?)" & selected, "${1}" & swapwith)
+            fileHex = Regex.Replace(fileHex, "\G((?:..)*?)" & selected, "${1}" & swapwith)
             Status("Finishing swap operation...")
             ' file is reassigned only after the conversion back to bytes succeeds. An exception
             ' before this line leaves the previous bytes in place.
-            file = StrUtils.str2byte(padded, True)
+            file = StrUtils.str2byte(fileHex, True)
             finishcode = 1
         Catch ex As Exception
             finishcode = 0
@@ -242,7 +242,7 @@ Partial Public Class Main
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Status("Swapping model hash...")
         Try
-            Dim padded = StrUtils.byte2str(file, True)
+            Dim fileHex = StrUtils.byte2str(file, True)
             ' Hashes doubles as the lookup table for models. The ModelSelectionBox index gives the
             ' hash to find, then the SwapWithBox2 index gives the replacement, so Hashes is left
             ' showing the replacement afterwards.
@@ -250,13 +250,13 @@ Partial Public Class Main
             Dim selected = Hashes.Text
             Hashes.SelectedIndex = SwapWithBox2.SelectedIndex
             Dim swapwith = Hashes.Text
-            If Regex.IsMatch(padded, "^(?:..)*?" & selected) = False Then
+            If Regex.IsMatch(fileHex, "^(?:..)*?" & selected) = False Then
                 finishcode = 2
                 Exit Try
             End If
-            padded = Regex.Replace(padded, "\G((?:..)*?)" & selected, "${1}" & swapwith)
+            fileHex = Regex.Replace(fileHex, "\G((?:..)*?)" & selected, "${1}" & swapwith)
             Status("Finishing swap operation...")
-            file = StrUtils.str2byte(padded, True)
+            file = StrUtils.str2byte(fileHex, True)
             finishcode = 1
         Catch ex As Exception
             finishcode = 0
